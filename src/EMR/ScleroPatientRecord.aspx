@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="ScleroPatientRecord.aspx.vb"
+<%@ Page Language="VB" AutoEventWireup="false" CodeBehind="ScleroPatientRecord.aspx.vb"
     Inherits="EMR_ScleroPatientRecord" EnableEventValidation="true" %>
 
 <!DOCTYPE html>

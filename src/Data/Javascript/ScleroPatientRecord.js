@@ -1,0 +1,116 @@
+// Client script of the Sclero patient record page (EMR/ScleroPatientRecord.aspx).
+// The form lives in an update panel: events are delegated to the document (bound once, by namespace),
+// and the states that hang on a tick are set again when a partial postback ends.
+
+function afterPartialPostBack(setState) {
+    if (window.Sys && Sys.WebForms) {
+        Sys.WebForms.PageRequestManager.getInstance().add_endRequest(setState);
+    }
+}
+
+// History: Gynae/Obs/GenBack Yes enables the relations list, No clears and disables it.
+function checkHistory() {
+    function setGenBack() {
+        var yes = $('#rbtlGenBack input[value="Y"]').prop('checked');
+        var relations = $('#chkGenBack input').prop('disabled', !yes);
+        if (!yes) {
+            relations.prop('checked', false);
+        }
+    }
+    $(document).off('.history').on('change.history', '#rbtlGenBack input', setGenBack);
+    setGenBack();
+    afterPartialPostBack(setGenBack);
+}
+
+// Complaints: nothing to do on the client; the server asks for at least one.
+function checkComplain() {
+}
+
+// Report: Color Doppler ticked enables its Lt./Rt. boxes, unticked clears and disables them.
+function checkReport() {
+    function setColorDoppler() {
+        var ticked = $('#chkColorDoppler').prop('checked');
+        var boxes = $('#txtLColorDoppler, #txtRColorDoppler').prop('disabled', !ticked);
+        if (!ticked) {
+            boxes.val('');
+        }
+    }
+    $(document).off('.report').on('change.report', '#chkColorDoppler', setColorDoppler);
+    setColorDoppler();
+    afterPartialPostBack(setColorDoppler);
+}
+
+// Blood: nothing to do on the client.
+function checkBlood() {
+}
+
+function Visit(visitDate) {
+    if (visitDate) {
+        $('#divVisitNumber').text('Visit Date: ' + visitDate);
+    }
+}
+
+// The page as a whole: the patient header of a visit, Enter in Patient ID, BMI, one-of-two pairs and the buttons.
+function Calltype(callFrom) {
+    $(document).off('.page')
+        .on('keydown.page', '#txtPatient', function (e) {
+            if (e.which == 13) {
+                e.preventDefault();
+                $('#btnhide').click();
+            }
+        })
+        .on('input.page change.page', '#txtWeight, #txtHeight', setBMI)
+        .on('click.page', '.chkLeg, .chkDrug, .chkskin, .chkfondo', function () {
+            if (this.checked) {
+                $('.' + this.className).not(this).prop('checked', false);
+            }
+        })
+        .on('click.page', '#btnNew', function () { $('#hidNewCourse').val('N'); })
+        .on('click.page', '#btnPrint', function () { window.print(); })
+        .on('click.page', '#btnClose', function () { window.close(); });
+    if (callFrom != 'MainMenu') {
+        $.ajax({
+            type: 'POST',
+            url: window.location.pathname + '/GetPatient',
+            contentType: 'application/json; charset=utf-8',
+            dataType: 'json',
+            data: JSON.stringify({ paramData: { PtNo: $('#hidPatientNo').val() } }),
+            success: function (result) {
+                var patient = result.d;
+                if (patient.RowStatus != 'Y') {
+                    ShowError('Warning', 'No sch patient found!');
+                    return;
+                }
+                $('#txtPatient').val(patient.PatientNo);
+                $('#txtPatientName').val(patient.PatientName);
+                $('#txtAgeGender').val(patient.AgeGender);
+                $('#txtAddress').val(patient.Address);
+                $('#txtMobileNo').val(patient.MobileNo);
+            }
+        });
+    }
+}
+
+// BMI in kg/m2 from the weight in kg and the height in cm, two decimals.
+function setBMI() {
+    var weight = parseFloat($('#txtWeight').val());
+    var height = parseFloat($('#txtHeight').val()) / 100;
+    $('#txtBMI').val(weight > 0 && height > 0 ? (weight / (height * height)).toFixed(2) : '');
+}
+
+// Key press filter: digits and one dot; control keys pass.
+function numDotOnly(e) {
+    var key = e.key !== undefined ? e.key : String.fromCharCode(e.which || e.keyCode);
+    if (key.length != 1 || /[0-9]/.test(key)) {
+        return true;
+    }
+    return key == '.' && (e.target || e.srcElement).value.indexOf('.') < 0;
+}
+
+function ShowError(kind, message) {
+    alert(kind + ': ' + message);
+}
+
+function ShowSuccess() {
+    alert('Record saved successfully.');
+}
