@@ -114,7 +114,8 @@ Public Class CourseRecordTests
         page.PostBack("btSave")
         page = FoundPatient(patientNo)
         Assert.Equal({"05/02/2027 second ", "05/03/2027 third "}, page.FollowUps())
-        Assert.Matches("<td align=""center"">\s*1\s*<input[^>]*hidItemSlno", page.Html)
+        page.ClickImage("imgDelete")
+        Assert.Equal({"05/03/2027 third "}, page.FollowUps())
     End Sub
 
     <Fact>

@@ -7,11 +7,12 @@ const { JSDOM, VirtualConsole } = require('jsdom');
 
 const page = process.env.SCLERO_URL + '/EMR/ScleroPatientRecord.aspx';
 const patientNo = 'JS' + Date.now().toString().slice(-8);
-execFileSync('psql', ['-h', '127.0.0.1', '-p', process.env.SCLERO_PGPORT, '-U', 'postgres', '-d', 'sclero', '-qc',
-    `INSERT INTO mrd_patient (ptc_ptno, ptc_ptname, ptc_gender, ptd_dob, ptc_loadd1, ptc_mobile)
-     VALUES ('${patientNo}', 'Meera Das', 'F', current_date - interval '40 years', 'Vazhuthacaud', '9000000001');
-     INSERT INTO sclero_patient (pt_no, spn_courseno, spc_lftprescomplnt, spc_lftcolordoppler)
-     VALUES ('${patientNo}', 1, 'LLP', 'GSV reflux')`]);
+execFileSync('psql', ['-h', '127.0.0.1', '-p', process.env.SCLERO_PGPORT, '-U', 'postgres', '-d', 'sclero', '-q', '-v', 'ON_ERROR_STOP=1', '-v', 'pt=' + patientNo], {
+    input: `INSERT INTO mrd_patient (ptc_ptno, ptc_ptname, ptc_gender, ptd_dob, ptc_loadd1, ptc_mobile)
+            VALUES (:'pt', 'Meera Das', 'F', current_date - interval '40 years', 'Vazhuthacaud', '9000000001');
+            INSERT INTO sclero_patient (pt_no, spn_courseno, spc_lftprescomplnt, spc_lftcolordoppler)
+            VALUES (:'pt', 1, 'LLP', 'GSV reflux');`
+});
 
 async function open(query) {
     const dom = new JSDOM(await (await fetch(page + query)).text(), {
@@ -119,12 +120,19 @@ test('New Course, Print and Close', async () => {
     assert.deepStrictEqual(window.said, ['print', 'close']);
 });
 
-test('the server\'s messages reach the user, and date pickers are drawn', async () => {
+test('the server\'s warning and success messages reach the user, and date pickers are drawn', async () => {
     const window = await open('?CallFrom=MainMenu');
-    window.ShowError('Warning', 'Select Complaints');
-    window.ShowSuccess();
-    assert.deepStrictEqual(window.said, ['Warning: Select Complaints', 'Record saved successfully.']);
     assert.ok(window.document.getElementById('txtDOA').classList.contains('hasDatepicker'));
+    window.document.getElementById('txtPatient').value = 'NOSUCHPATIENT';
+    click(window, '#btnhide');
+    await until(() => window.said.length == 1);
+    assert.deepStrictEqual(window.said, ['Warning: No sch patient found!']);
+    window.document.getElementById('txtPatient').value = patientNo;
+    click(window, '#btnhide');
+    await until(() => window.document.getElementById('txtPatientName').value == 'Meera Das');
+    click(window, '#btSave');
+    await until(() => window.said.length == 2);
+    assert.strictEqual(window.said[1], 'Record saved successfully.');
 });
 
 test('after a partial postback the boxes take their states again and the aids still work', async () => {
