@@ -65,18 +65,22 @@ Public Class PageClient
 
     ' What the page shows in a field, or Nothing when it isn't there.
     Public Function Value(id As String) As String
-        Dim input As Match = Regex.Match(Html, "<input[^>]*id=""" & id & """[^>]*>")
+        Dim input As Match = InputTag(id)
         If input.Success Then Return If(Attribute(input.Value, "value"), "")
         Dim area As Match = Regex.Match(Html, "<textarea[^>]*id=""" & id & """[^>]*>(.*?)</textarea>", RegexOptions.Singleline)
         Return If(area.Success, WebUtility.HtmlDecode(area.Groups(1).Value), Nothing)
     End Function
 
+    Private Function InputTag(id As String) As Match
+        Return Regex.Match(Html, "<input[^>]*id=""" & id & """[^>]*>")
+    End Function
+
     Public Function IsChecked(id As String) As Boolean
-        Return Regex.Match(Html, "<input[^>]*id=""" & id & """[^>]*>").Value.Contains("checked=")
+        Return InputTag(id).Value.Contains("checked=")
     End Function
 
     Public Function IsDisabled(id As String) As Boolean
-        Return Regex.Match(Html, "<input[^>]*id=""" & id & """[^>]*>").Value.Contains("disabled=")
+        Return InputTag(id).Value.Contains("disabled=")
     End Function
 
     ' The follow-up rows shown: date, remarks and investigation of each.

@@ -1,8 +1,11 @@
 // Client script of the Sclero patient record page (EMR/ScleroPatientRecord.aspx).
-// The form lives in an update panel: events are delegated to the document (bound once, by namespace),
+// The form lives in an update panel: events are delegated to the document (bound once),
 // and the states that hang on a tick are set again when a partial postback ends.
 
-function afterPartialPostBack(setState) {
+// Sets a state now, whenever the ticks of selector change, and after each partial postback.
+function keepState(selector, setState) {
+    $(document).off('change', selector).on('change', selector, setState);
+    setState();
     if (window.Sys && Sys.WebForms) {
         Sys.WebForms.PageRequestManager.getInstance().add_endRequest(setState);
     }
@@ -17,9 +20,7 @@ function checkHistory() {
             relations.prop('checked', false);
         }
     }
-    $(document).off('.history').on('change.history', '#rbtlGenBack input', setGenBack);
-    setGenBack();
-    afterPartialPostBack(setGenBack);
+    keepState('#rbtlGenBack input', setGenBack);
 }
 
 // Complaints: nothing to do on the client; the server asks for at least one.
@@ -35,9 +36,7 @@ function checkReport() {
             boxes.val('');
         }
     }
-    $(document).off('.report').on('change.report', '#chkColorDoppler', setColorDoppler);
-    setColorDoppler();
-    afterPartialPostBack(setColorDoppler);
+    keepState('#chkColorDoppler', setColorDoppler);
 }
 
 // Blood: nothing to do on the client.
