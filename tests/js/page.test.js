@@ -110,14 +110,21 @@ test('each pair holds at most one tick', async () => {
     assert.ok(checked('chkPOL') === false && checked('chkSTS') && checked('chkLeftLeg'));
 });
 
-test('New Course, Print and Close', async () => {
+test('New Course, Clear Item, Alt+S, Print and Close', async () => {
     const window = await open('?CallFrom=MainMenu');
+    window.__doPostBack = (target) => window.said.push('post ' + target);
+    window.document.forms[0].addEventListener('submit', () => window.said.push('submit'));
     click(window, '#btnNew');
     assert.strictEqual(window.document.getElementById('hidNewCourse').value, 'N');
+    const footer = ['txtDate', 'txtFollowRemarks', 'txtInvgst', 'hidFootItemSlno'].map((id) => window.document.querySelector(`[id$="_${id}"]`));
+    footer.forEach((box) => box.value = '1');
+    click(window, '[id$="_imgclear"]');
+    assert.deepStrictEqual(footer.map((box) => box.value), ['', '', '', '']);
+    window.document.body.dispatchEvent(new window.KeyboardEvent('keydown', { key: 's', altKey: true, keyCode: 83, which: 83, bubbles: true }));
     window.document.getElementById('btnPrint').disabled = false;
     click(window, '#btnPrint');
     click(window, '#btnClose');
-    assert.deepStrictEqual(window.said, ['print', 'close']);
+    assert.deepStrictEqual(window.said, ['post btSave', 'print', 'close']);
 });
 
 test('the server\'s warning and success messages reach the user, and date pickers are drawn', async () => {

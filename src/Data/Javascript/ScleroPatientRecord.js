@@ -49,7 +49,8 @@ function Visit(visitDate) {
     }
 }
 
-// The page as a whole: the patient header of a visit, Enter in Patient ID, BMI, one-of-two pairs and the buttons.
+// The page as a whole: the patient header of a visit, Enter in Patient ID, BMI, one-of-two pairs, the follow-up
+// footer's Clear Item, Alt+S for Save and the buttons.
 function Calltype(callFrom) {
     $(document).off('.page')
         .on('keydown.page', '#txtPatient', function (e) {
@@ -62,6 +63,16 @@ function Calltype(callFrom) {
         .on('click.page', '.chkLeg, .chkDrug, .chkskin, .chkfondo', function () {
             if (this.checked) {
                 $('.' + this.className).not(this).prop('checked', false);
+            }
+        })
+        .on('click.page', '[id$="_imgclear"]', function (e) {
+            e.preventDefault();
+            $(this).closest('tr').find('input').not(':image').val('');
+        })
+        .on('keydown.page', function (e) {
+            if (e.altKey && e.which == 83) {
+                e.preventDefault();
+                $('#btSave').click();
             }
         })
         .on('click.page', '#btnNew', function () { $('#hidNewCourse').val('N'); })
