@@ -542,6 +542,9 @@ Partial Class EMR_ScleroPatientRecord
 
     Public Sub ClearData()
         Try
+            txtWeight.Value = String.Empty
+            txtHeight.Value = String.Empty
+            txtBMI.Value = String.Empty
             txtOccupation.Value = String.Empty
             txtDOA.Value = String.Empty
             txtDOD.Value = String.Empty
@@ -562,6 +565,8 @@ Partial Class EMR_ScleroPatientRecord
             txtRColorDoppler.Disabled = True
             txtECG.Value = String.Empty
             txtTherapyOn.Value = String.Empty
+            chkLeftLeg.Checked = False
+            chkRightLeg.Checked = False
             txtLProcNo.Value = String.Empty
             txtLProcOn.Value = String.Empty
             txtRProcNo.Value = String.Empty
@@ -671,7 +676,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkHistory.ClearSelection()
                         strHistory = row("SPC_HISTORY").ToString.Split("|")
                         For i = 0 To strHistory.Length - 1
-                            chkHistory.Items.FindByValue(strHistory(i).ToString).Selected = True
+                            If chkHistory.Items.FindByValue(strHistory(i).ToString) IsNot Nothing Then chkHistory.Items.FindByValue(strHistory(i).ToString).Selected = True
                         Next
                     Else
                         chkHistory.ClearSelection()
@@ -682,7 +687,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkLeftComplaints.ClearSelection()
                         strLeftComplaints = row("SPC_LFTPRESCOMPLNT").ToString.Split("|")
                         For i = 0 To strLeftComplaints.Length - 1
-                            chkLeftComplaints.Items.FindByValue(strLeftComplaints(i).ToString).Selected = True
+                            If chkLeftComplaints.Items.FindByValue(strLeftComplaints(i).ToString) IsNot Nothing Then chkLeftComplaints.Items.FindByValue(strLeftComplaints(i).ToString).Selected = True
                         Next
                     Else
                         chkLeftComplaints.ClearSelection()
@@ -692,7 +697,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkRightComplaints.ClearSelection()
                         strRightComplaints = row("SPC_RGTPRESCOMPLNT").ToString.Split("|")
                         For i = 0 To strRightComplaints.Length - 1
-                            chkRightComplaints.Items.FindByValue(strRightComplaints(i).ToString).Selected = True
+                            If chkRightComplaints.Items.FindByValue(strRightComplaints(i).ToString) IsNot Nothing Then chkRightComplaints.Items.FindByValue(strRightComplaints(i).ToString).Selected = True
                         Next
                     Else
                         chkRightComplaints.ClearSelection()
@@ -705,7 +710,7 @@ Partial Class EMR_ScleroPatientRecord
                         If row("SPC_ISGENBAKGROUND") = "Y" And IsDBNull(row("SPC_GENTICBKGROUND")) = False Then
                             strGenBack = row("SPC_GENTICBKGROUND").ToString.Split("|")
                             For i = 0 To strGenBack.Length - 1
-                                chkGenBack.Items.FindByValue(strGenBack(i).ToString).Selected = True
+                                If chkGenBack.Items.FindByValue(strGenBack(i).ToString) IsNot Nothing Then chkGenBack.Items.FindByValue(strGenBack(i).ToString).Selected = True
                             Next
                         End If
                         chkGenBack.Enabled = True
@@ -722,13 +727,15 @@ Partial Class EMR_ScleroPatientRecord
                         chkBlood.ClearSelection()
                         strBlood = row("SPC_BLOOD").ToString.Split("|")
                         For i = 0 To strBlood.Length - 1
-                            chkBlood.Items.FindByValue(strBlood(i).ToString).Selected = True
+                            If chkBlood.Items.FindByValue(strBlood(i).ToString) IsNot Nothing Then chkBlood.Items.FindByValue(strBlood(i).ToString).Selected = True
                         Next
                     Else
                         chkBlood.ClearSelection()
                     End If
                     If (IsDBNull(row("SPC_LFTCOLORDOPPLER")) = False) Or (IsDBNull(row("SPC_RGTCOLORDOPPLER")) = False) Then
                         chkColorDoppler.Checked = True
+                        txtLColorDoppler.Disabled = False
+                        txtRColorDoppler.Disabled = False
                         txtLColorDoppler.Value = IIf(IsDBNull(row("SPC_LFTCOLORDOPPLER")) = True, String.Empty, row("SPC_LFTCOLORDOPPLER"))
                         txtRColorDoppler.Value = IIf(IsDBNull(row("SPC_RGTCOLORDOPPLER")) = True, String.Empty, row("SPC_RGTCOLORDOPPLER"))
                     Else
@@ -748,8 +755,10 @@ Partial Class EMR_ScleroPatientRecord
                     If IsDBNull(row("SPC_THERAPYON")) = False Then
                         If row("SPC_THERAPYON") = "L" Then
                             chkLeftLeg.Checked = True
+                            chkRightLeg.Checked = False
                         Else
-                            chkRightLeg.Checked = True
+                            chkLeftLeg.Checked = False
+                            chkRightLeg.Checked = (row("SPC_THERAPYON") = "R")
                         End If
                     Else
                         chkLeftLeg.Checked = False
@@ -767,7 +776,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkprocedureto.ClearSelection()
                         strAdverseReactns = row("SPC_PROCDOFFERTO").ToString.Split("|")
                         For i = 0 To strAdverseReactns.Length - 1
-                            chkprocedureto.Items.FindByValue(strAdverseReactns(i).ToString).Selected = True
+                            If chkprocedureto.Items.FindByValue(strAdverseReactns(i).ToString) IsNot Nothing Then chkprocedureto.Items.FindByValue(strAdverseReactns(i).ToString).Selected = True
                         Next
                     Else
                         chkprocedureto.ClearSelection()
@@ -818,7 +827,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkAdverse.ClearSelection()
                         strAdverseReactns = row("SPC_ADVERSREACTNS").ToString.Split("|")
                         For i = 0 To strAdverseReactns.Length - 1
-                            chkAdverse.Items.FindByValue(strAdverseReactns(i).ToString).Selected = True
+                            If chkAdverse.Items.FindByValue(strAdverseReactns(i).ToString) IsNot Nothing Then chkAdverse.Items.FindByValue(strAdverseReactns(i).ToString).Selected = True
                         Next
                     Else
                         chkAdverse.ClearSelection()

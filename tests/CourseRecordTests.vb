@@ -69,6 +69,25 @@ Public Class CourseRecordTests
         Assert.Contains("ShowSuccess();", page.Html)
         Assert.Equal(1L, Courses(patientNo))
         Assert.Equal("Review in a month", FoundPatient(patientNo).Value("txtNotes"))
+
+        page.Fields("txtPatient") = NewPatient()
+        page.PostBack("btnhide")
+        Assert.Equal("", page.Value("txtWeight"))
+        Assert.False(page.IsChecked("chkRightLeg"))
+    End Sub
+
+    <Fact>
+    Public Sub StoredCourseLoadsWholeWithAValueOutOfItsListAndFollowUpsShownAsText()
+        Dim patientNo As String = NewPatient()
+        Scalar("INSERT INTO sclero_patient (pt_no, spn_courseno, spc_history, spc_therapyon, spc_notes) VALUES (@p0, 1, 'DM|OLD', '', 'Loaded')", patientNo)
+        Scalar("INSERT INTO sclero_followup (pt_no, spn_courseno, spn_order, spd_followupdate, spc_remarks, spc_investigations) " &
+               "VALUES (@p0, 1, 1, '2027-01-05', '<b>Review</b>', '<i>Duplex</i>')", patientNo)
+        Dim page As PageClient = FoundPatient(patientNo)
+        Assert.True(page.IsChecked("chkHistory_0"))
+        Assert.Equal("Loaded", page.Value("txtNotes"))
+        Assert.False(page.IsChecked("chkLeftLeg") Or page.IsChecked("chkRightLeg"))
+        Assert.Contains("&lt;b&gt;Review&lt;/b&gt;", page.Html)
+        Assert.Contains("&lt;i&gt;Duplex&lt;/i&gt;", page.Html)
     End Sub
 
     <Fact>

@@ -1252,7 +1252,7 @@ Namespace ASP
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             item = CType(literal.BindingContainer, RepeaterItem)
             Dim dataItem As Object = item.DataItem
-            literal.SetDataBoundString(0, Convert.ToString(dataItem("Remarks"), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(Convert.ToString(dataItem("Remarks"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -1288,7 +1288,7 @@ Namespace ASP
             Dim literal As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             item = CType(literal.BindingContainer, RepeaterItem)
             Dim dataItem As Object = item.DataItem
-            literal.SetDataBoundString(0, Convert.ToString(dataItem("Investigation"), CultureInfo.CurrentCulture))
+            literal.SetDataBoundString(0, System.Web.HttpUtility.HtmlEncode(Convert.ToString(dataItem("Investigation"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()>

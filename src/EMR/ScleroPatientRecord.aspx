@@ -422,11 +422,11 @@
                                         <input type="hidden" id="hidDate" runat="server" value='<%#CType(Container.DataItem("FollowupDate"), DateTime).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)%>' />
                                     </td>
                                      <td>
-                                        <%#Container.DataItem("Remarks")%>
+                                        <%#HttpUtility.HtmlEncode(Container.DataItem("Remarks"))%>
                                         <input type="hidden" id="hidRemarks" runat="server" value='<%#Container.DataItem("Remarks")%>' />
                                     </td>
                                      <td>
-                                        <%#Container.DataItem("Investigation")%>
+                                        <%#HttpUtility.HtmlEncode(Container.DataItem("Investigation"))%>
                                         <input type="hidden" id="hidInvgst" runat="server" value='<%#Container.DataItem("Investigation")%>' />
                                     </td>
                                    <td align="center">
