@@ -40,20 +40,20 @@ Partial Class EMR_ScleroPatientRecord
         Dim objMrd As New Cylaza.Mediware.CAS.Domain.MRDPatientLinkingBLL
         Dim dtPatDetails As New DataTable
         Dim objPat As New Cylaza.Mediware.CAS.Domain.PatientBLL
-        Dim patstatus As String = ""
+        Dim PatientNo As String = ""
         Dim Address As String = ""
         Dim Gender As String = ""
 
         If txtPatient.Value <> "" Then
-            patstatus = objPat.PatientNumberConvert(txtPatient.Value)
+            PatientNo = objPat.PatientNumberConvert(txtPatient.Value)
 
-            If patstatus <> "" Then
-                dtPatDetails = objMrd.GetPatientDetails(patstatus)
+            If PatientNo <> "" Then
+                dtPatDetails = objMrd.GetPatientDetails(PatientNo)
                 If dtPatDetails IsNot Nothing Then
                     If dtPatDetails.Rows.Count > 0 Then
                         ClearData()
                         Dim row As DataRow = dtPatDetails.Rows(0)
-                        txtPatient.Value = patstatus
+                        txtPatient.Value = PatientNo
                         If IsDBNull(row("ptc_ptname")) = False Then
                             txtPatientName.Value = row("ptc_ptname")
                         Else
@@ -97,18 +97,18 @@ Partial Class EMR_ScleroPatientRecord
         Dim objMrd As New Cylaza.Mediware.CAS.Domain.MRDPatientLinkingBLL
         Dim dtPatDetails As New DataTable
         Dim objPat As New Cylaza.Mediware.CAS.Domain.PatientBLL
-        Dim patstatus As String = ""
+        Dim PatientNo As String = ""
         Dim Address As String = ""
         Dim PatientDetails As Dictionary(Of String, String)
 
-        patstatus = objPat.PatientNumberConvert(paramData("PtNo"))
-        dtPatDetails = objMrd.GetPatientDetails(patstatus)
+        PatientNo = objPat.PatientNumberConvert(paramData("PtNo"))
+        dtPatDetails = objMrd.GetPatientDetails(PatientNo)
         PatientDetails = New Dictionary(Of String, String)
         If dtPatDetails IsNot Nothing Then
             If dtPatDetails.Rows.Count > 0 Then
                 Dim row As DataRow = dtPatDetails.Rows(0)
                 PatientDetails.Add("RowStatus", "Y")
-                PatientDetails.Add("PatientNo", patstatus)
+                PatientDetails.Add("PatientNo", PatientNo)
                 If IsDBNull(row("ptc_ptname")) = False Then
                     PatientDetails.Add("PatientName", row("ptc_ptname"))
                 Else
