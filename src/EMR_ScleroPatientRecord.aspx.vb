@@ -243,7 +243,7 @@ Partial Class EMR_ScleroPatientRecord
         Dim Listitem As ListItem
         Try
             If Request("Pt_No") <> "" Then
-                eScleroDto.PT_NO = Request("Pt_No").ToString()
+                eScleroDto.PT_NO = Request("Pt_No")
             Else
                 eScleroDto.PT_NO = txtPatient.Value
             End If
@@ -676,7 +676,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkHistory.ClearSelection()
                         strHistory = row("SPC_HISTORY").ToString.Split("|")
                         For i = 0 To strHistory.Length - 1
-                            If chkHistory.Items.FindByValue(strHistory(i).ToString) IsNot Nothing Then chkHistory.Items.FindByValue(strHistory(i).ToString).Selected = True
+                            If chkHistory.Items.FindByValue(strHistory(i)) IsNot Nothing Then chkHistory.Items.FindByValue(strHistory(i)).Selected = True
                         Next
                     Else
                         chkHistory.ClearSelection()
@@ -687,7 +687,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkLeftComplaints.ClearSelection()
                         strLeftComplaints = row("SPC_LFTPRESCOMPLNT").ToString.Split("|")
                         For i = 0 To strLeftComplaints.Length - 1
-                            If chkLeftComplaints.Items.FindByValue(strLeftComplaints(i).ToString) IsNot Nothing Then chkLeftComplaints.Items.FindByValue(strLeftComplaints(i).ToString).Selected = True
+                            If chkLeftComplaints.Items.FindByValue(strLeftComplaints(i)) IsNot Nothing Then chkLeftComplaints.Items.FindByValue(strLeftComplaints(i)).Selected = True
                         Next
                     Else
                         chkLeftComplaints.ClearSelection()
@@ -697,7 +697,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkRightComplaints.ClearSelection()
                         strRightComplaints = row("SPC_RGTPRESCOMPLNT").ToString.Split("|")
                         For i = 0 To strRightComplaints.Length - 1
-                            If chkRightComplaints.Items.FindByValue(strRightComplaints(i).ToString) IsNot Nothing Then chkRightComplaints.Items.FindByValue(strRightComplaints(i).ToString).Selected = True
+                            If chkRightComplaints.Items.FindByValue(strRightComplaints(i)) IsNot Nothing Then chkRightComplaints.Items.FindByValue(strRightComplaints(i)).Selected = True
                         Next
                     Else
                         chkRightComplaints.ClearSelection()
@@ -710,7 +710,7 @@ Partial Class EMR_ScleroPatientRecord
                         If row("SPC_ISGENBAKGROUND") = "Y" And IsDBNull(row("SPC_GENTICBKGROUND")) = False Then
                             strGenBack = row("SPC_GENTICBKGROUND").ToString.Split("|")
                             For i = 0 To strGenBack.Length - 1
-                                If chkGenBack.Items.FindByValue(strGenBack(i).ToString) IsNot Nothing Then chkGenBack.Items.FindByValue(strGenBack(i).ToString).Selected = True
+                                If chkGenBack.Items.FindByValue(strGenBack(i)) IsNot Nothing Then chkGenBack.Items.FindByValue(strGenBack(i)).Selected = True
                             Next
                         End If
                         chkGenBack.Enabled = True
@@ -727,7 +727,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkBlood.ClearSelection()
                         strBlood = row("SPC_BLOOD").ToString.Split("|")
                         For i = 0 To strBlood.Length - 1
-                            If chkBlood.Items.FindByValue(strBlood(i).ToString) IsNot Nothing Then chkBlood.Items.FindByValue(strBlood(i).ToString).Selected = True
+                            If chkBlood.Items.FindByValue(strBlood(i)) IsNot Nothing Then chkBlood.Items.FindByValue(strBlood(i)).Selected = True
                         Next
                     Else
                         chkBlood.ClearSelection()
@@ -776,7 +776,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkprocedureto.ClearSelection()
                         strAdverseReactns = row("SPC_PROCDOFFERTO").ToString.Split("|")
                         For i = 0 To strAdverseReactns.Length - 1
-                            If chkprocedureto.Items.FindByValue(strAdverseReactns(i).ToString) IsNot Nothing Then chkprocedureto.Items.FindByValue(strAdverseReactns(i).ToString).Selected = True
+                            If chkprocedureto.Items.FindByValue(strAdverseReactns(i)) IsNot Nothing Then chkprocedureto.Items.FindByValue(strAdverseReactns(i)).Selected = True
                         Next
                     Else
                         chkprocedureto.ClearSelection()
@@ -827,7 +827,7 @@ Partial Class EMR_ScleroPatientRecord
                         chkAdverse.ClearSelection()
                         strAdverseReactns = row("SPC_ADVERSREACTNS").ToString.Split("|")
                         For i = 0 To strAdverseReactns.Length - 1
-                            If chkAdverse.Items.FindByValue(strAdverseReactns(i).ToString) IsNot Nothing Then chkAdverse.Items.FindByValue(strAdverseReactns(i).ToString).Selected = True
+                            If chkAdverse.Items.FindByValue(strAdverseReactns(i)) IsNot Nothing Then chkAdverse.Items.FindByValue(strAdverseReactns(i)).Selected = True
                         Next
                     Else
                         chkAdverse.ClearSelection()
