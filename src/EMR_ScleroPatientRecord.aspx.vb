@@ -228,7 +228,6 @@ Partial Class EMR_ScleroPatientRecord
         Dim eScleroDto As New Cylaza.Mediware.CAS.Core.ScleroPatientDTO
         Dim eScleroBll As New Cylaza.Mediware.CAS.Domain.ScleroPatientBLL
         Dim eOpd As New Cylaza.Mediware.CAS.Core.OpConsultDto
-        Dim eOpdBll As New Cylaza.Mediware.CAS.Domain.ScleroPatientBLL
         Dim eFollowup As New Cylaza.Mediware.CAS.Core.Followup
         Dim strHistory As String
         Dim strComplaints As String
