@@ -234,7 +234,7 @@ Partial Class EMR_ScleroPatientRecord
         Dim strLeftComplaints As String
         Dim strRightComplaints As String
         Dim strBlood As String
-        Dim strAdverseReactns As String
+        Dim strProcedureTo As String
         Dim i As Integer
         Dim dtpDOA As DateTime
         Dim dtpDOD As DateTime
@@ -409,17 +409,17 @@ Partial Class EMR_ScleroPatientRecord
             End If
             eScleroDto.SPC_RGTPROCDNO = txtRProcNo.Value.Trim
 
-            strAdverseReactns = ""
+            strProcedureTo = ""
             For Each Listitem In chkprocedureto.Items
                 If Listitem.Selected = True Then
-                    If strAdverseReactns.Length > 0 Then
-                        strAdverseReactns = strAdverseReactns & "|" & Listitem.Value
+                    If strProcedureTo.Length > 0 Then
+                        strProcedureTo = strProcedureTo & "|" & Listitem.Value
                     Else
-                        strAdverseReactns = Listitem.Value
+                        strProcedureTo = Listitem.Value
                     End If
                 End If
             Next
-            eScleroDto.SPC_PROCDOFFERTO = strAdverseReactns.Trim
+            eScleroDto.SPC_PROCDOFFERTO = strProcedureTo.Trim
             eScleroDto.SPC_REMARKS = txtRemarks.Value.Trim
 
             If chkPOL.Checked Then
@@ -610,6 +610,7 @@ Partial Class EMR_ScleroPatientRecord
         Dim strRightComplaints() As String
         Dim strGenBack() As String
         Dim strBlood() As String
+        Dim strProcedureTo() As String
         Dim strAdverseReactns() As String
         Dim Pt_No As String = ""
         Dim i As Integer
@@ -773,9 +774,9 @@ Partial Class EMR_ScleroPatientRecord
 
                     If IsDBNull(row("SPC_PROCDOFFERTO")) = False Then
                         chkprocedureto.ClearSelection()
-                        strAdverseReactns = row("SPC_PROCDOFFERTO").ToString.Split("|")
-                        For i = 0 To strAdverseReactns.Length - 1
-                            If chkprocedureto.Items.FindByValue(strAdverseReactns(i)) IsNot Nothing Then chkprocedureto.Items.FindByValue(strAdverseReactns(i)).Selected = True
+                        strProcedureTo = row("SPC_PROCDOFFERTO").ToString.Split("|")
+                        For i = 0 To strProcedureTo.Length - 1
+                            If chkprocedureto.Items.FindByValue(strProcedureTo(i)) IsNot Nothing Then chkprocedureto.Items.FindByValue(strProcedureTo(i)).Selected = True
                         Next
                     Else
                         chkprocedureto.ClearSelection()
